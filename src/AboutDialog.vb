@@ -85,8 +85,10 @@ Public Class AboutDialog
 
     Private Sub lblTitle_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles lblTitle.Paint
         ' The font is picked and the label resized on every paint, so a longer title shrinks to
-        ' fit without any layout code.
-        Me.lblTitle.Font = SelectFont(e, Me.AssemblyTitle)
+        ' fit without any layout code. Mono repaints a label each time its Font is set, so the
+        ' font is set only when it changes.
+        Dim titleFont As Font = SelectFont(e, Me.AssemblyTitle)
+        If Not titleFont.Equals(Me.lblTitle.Font) Then Me.lblTitle.Font = titleFont
         Me.lblTitle.Height = Me.lblTitle.Font.Height
 
         'Positions the label in the center of the title picture.

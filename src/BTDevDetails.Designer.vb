@@ -218,6 +218,7 @@ Partial Class BTDevDetails
         '
         'ListW
         '
+        Me.ListW.LargeImageList = Me.ImageList1
         Me.ListW.Location = New System.Drawing.Point(5, 29)
         Me.ListW.Name = "ListW"
         Me.ListW.Size = New System.Drawing.Size(384, 216)

@@ -54,7 +54,7 @@ Public Class BTDevDetails
         For Ix As Integer = 0 To Math.Max(DataSetHUDA.Tables("HUDA").Rows.Count - 1, 0)
             If DataSetHUDA.Tables("HUDA").Rows.Count = 0 Then
                 Dim LIink As String
-                LIink = Application.StartupPath & "\img\thumbnail.bmp"
+                LIink = IO.Path.Combine(Application.StartupPath, "img", "thumbnail.bmp")
                 ' Load has no Try block, so a missing or unreadable image file throws out of Load.
                 Dim bmp As New Bitmap(LIink)
                 ImageList1.Images.Add(bmp)
@@ -64,7 +64,7 @@ Public Class BTDevDetails
                 ListW.Items(ListW.Items.Count - 1).Tag = LIink
             Else
                 Dim LIink As String
-                LIink = Application.StartupPath & "\img\" & DataSetHUDA.Tables("HUDA").Rows(Ix).Item("PicPath")
+                LIink = IO.Path.Combine(Application.StartupPath, "img", DataSetHUDA.Tables("HUDA").Rows(Ix).Item("PicPath"))
                 Dim bmp As New Bitmap(LIink)
                 ImageList1.Images.Add(bmp)
                 ListW.Items.Add(DataSetHUDA.Tables("HUDA").Rows(Ix).Item("DeviceName"), ImageList1.Images.Count - 1)

@@ -1,0 +1,3 @@
+Public Class BeamingServiceSetting
+
+End Class
