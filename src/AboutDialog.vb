@@ -89,7 +89,8 @@ Public Class AboutDialog
         ' font is set only when it changes.
         Dim titleFont As Font = SelectFont(e, Me.AssemblyTitle)
         If Not titleFont.Equals(Me.lblTitle.Font) Then Me.lblTitle.Font = titleFont
-        Me.lblTitle.Height = Me.lblTitle.Font.Height
+        ' Mono draws no line of text in a label just one font height tall, hence the pixel more.
+        Me.lblTitle.Height = Me.lblTitle.Font.Height + 1
 
         'Positions the label in the center of the title picture.
         Me.lblTitle.Top = CInt(Me.picApplication.Top + Math.Round(Me.picApplication.Height / 2) - Math.Round(Me.lblTitle.Height / 2))

@@ -45,7 +45,8 @@ Friend Module Harness
     ''' <summary>
     ''' Calls open, which shows a modal dialog, and runs whileOpen on the dialog's message loop a
     ''' second and a half later, after its first paint and the first tick of a one-second timer.
-    ''' whileOpen closes the dialog; if it throws, the dialog is closed and the failure rethrown.
+    ''' whileOpen closes the dialog; if it throws or leaves the dialog open, the dialog is closed
+    ''' and the failure rethrown.
     ''' </summary>
     Friend Sub WithDialog(ByVal open As Action, ByVal whileOpen As Action)
         Dim failure As ExceptionDispatchInfo = Nothing
@@ -56,10 +57,13 @@ Friend Module Harness
                                        whileOpen()
                                    Catch ex As Exception
                                        failure = ExceptionDispatchInfo.Capture(ex)
-                                       For Each form As Form In Application.OpenForms
-                                           If form.Modal Then form.DialogResult = DialogResult.Cancel
-                                       Next
                                    End Try
+                                   For Each form As Form In Application.OpenForms
+                                       If form.Modal AndAlso form.DialogResult = DialogResult.None Then
+                                           If failure Is Nothing Then failure = ExceptionDispatchInfo.Capture(New Exception(form.Name & " was left open"))
+                                           form.DialogResult = DialogResult.Cancel
+                                       End If
+                                   Next
                                End Sub
         timer.Start()
         open()
