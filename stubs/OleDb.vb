@@ -76,7 +76,7 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Function Fill(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
-            Using adapter As New SqliteDataAdapter(SelectCommand.ToSqlite())
+            Using command As SqliteCommand = SelectCommand.ToSqlite(), adapter As New SqliteDataAdapter(command)
                 Return adapter.Fill(dataSet, srcTable)
             End Using
         End Function
