@@ -7,13 +7,15 @@ Public Class DetailsRulesTests
     Private Const Device As String = "001A7DDA7113"
 
     ''' <summary>
-    ''' Loads MainForm, gives it the device and the rules, as the program does before it opens
-    ''' Details, and returns what the rules decide for a Details dialog, which is left in dialog.
+    ''' Loads MainForm, which makes the database, puts these OneFileBeam rows in it, gives MainForm
+    ''' the device and the rules, as the program does before it opens Details, and returns what the
+    ''' rules decide for a Details dialog, which is left in dialog.
     ''' </summary>
-    Private Shared Function Accepted(ByVal deviceClass As String, ByVal contToSuccess As String, ByVal devicesType As String,
+    Private Shared Function Accepted(ByVal beams As String(), ByVal deviceClass As String, ByVal contToSuccess As String, ByVal devicesType As String,
                                      Optional ByRef dialog As Global.QuasaZo.BTDevDetails = Nothing) As Boolean
         Dim main = Forms.MainForm
         main.Show()
+        Database({}, beams)
         main.DeviceString = Device & "-!@#$%^&-Phone-!@#$%^&-" & deviceClass
         main.OneFileName = "Welcome.jpg"
         main.ContToSuccess = contToSuccess
@@ -30,8 +32,7 @@ Public Class DetailsRulesTests
         OnOwnThread(
             Sub()
                 Dim dialog As Global.QuasaZo.BTDevDetails = Nothing
-                Database({}, {Device & "|Welcome.jpg|OK, Final"})
-                Assert.True(Accepted("CellPhone", "Yes", "NormalAndSmart", dialog))
+                Assert.True(Accepted({Device & "|Welcome.jpg|OK, Final"}, "CellPhone", "Yes", "NormalAndSmart", dialog))
                 Assert.Equal("2", dialog.Label2.Text)
                 Assert.Equal("2", dialog.Label5.Text)
             End Sub)
@@ -42,9 +43,9 @@ Public Class DetailsRulesTests
         OnOwnThread(
             Sub()
                 Dim dialog As Global.QuasaZo.BTDevDetails = Nothing
-                Database({}, {Device & "|Welcome.jpg|Refused", Device & "|Welcome.jpg|Timeout", Device & "|Welcome.jpg|Failed",
-                              Device & "|Other.jpg|OK, Final", "0017E5A1B2C3|Welcome.jpg|Refused"})
-                Assert.False(Accepted("CellPhone", "Yes", "NormalAndSmart", dialog))
+                Dim beams = {Device & "|Welcome.jpg|Refused", Device & "|Welcome.jpg|Timeout", Device & "|Welcome.jpg|Failed",
+                             Device & "|Other.jpg|OK, Final", "0017E5A1B2C3|Welcome.jpg|Refused"}
+                Assert.False(Accepted(beams, "CellPhone", "Yes", "NormalAndSmart", dialog))
                 Assert.Equal("3 devices", dialog.Label2.Text)
                 Assert.Equal(Device, dialog.Label5.Text)
             End Sub)
@@ -75,8 +76,8 @@ Public Class DetailsRulesTests
                                                ByVal tries As Integer, ByVal expected As Boolean)
         OnOwnThread(
             Sub()
-                Database({}, Enumerable.Repeat(Device & "|Welcome.jpg|Refused", tries).ToArray())
-                Assert.Equal(expected, Accepted(deviceClass, contToSuccess, devicesType))
+                Dim beams = Enumerable.Repeat(Device & "|Welcome.jpg|Refused", tries).ToArray()
+                Assert.Equal(expected, Accepted(beams, deviceClass, contToSuccess, devicesType))
             End Sub)
     End Sub
 
