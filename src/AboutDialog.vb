@@ -88,7 +88,12 @@ Public Class AboutDialog
         ' fit without any layout code. Mono repaints a label each time its Font is set, so the
         ' font is set only when it changes.
         Dim titleFont As Font = SelectFont(e, Me.AssemblyTitle)
-        If Not titleFont.Equals(Me.lblTitle.Font) Then Me.lblTitle.Font = titleFont
+        Dim unusedFont As Font = titleFont
+        If Not titleFont.Equals(Me.lblTitle.Font) Then
+            unusedFont = Me.lblTitle.Font
+            Me.lblTitle.Font = titleFont
+        End If
+        unusedFont.Dispose()
         ' Mono draws no line of text in a label just one font height tall, hence the pixel more.
         Me.lblTitle.Height = Me.lblTitle.Font.Height + 1
 
@@ -130,7 +135,7 @@ Public Class AboutDialog
         Dim i As Integer
 
         ' Step through the different fonts in the list
-        For i = 0 To UBound(fonts, 1) - 1
+        For i = 0 To UBound(fonts, 1)
             ' Measure the text with each of the fonts
             proposedSize = TextRenderer.MeasureText(e.Graphics, strTitle, fonts(i), sizeMax, flags)
 
@@ -141,12 +146,18 @@ Public Class AboutDialog
             End If
         Next i
 
+        ' The fonts not returned are disposed.
+        For Each unusedFont As Font In fonts
+            If Not flFontFound OrElse unusedFont IsNot fonts(i) Then unusedFont.Dispose()
+        Next
+
         ' return the font so  the calling code can use it
         ' use the default font if a proper font could not be 
         ' found
         If Not flFontFound Then
             Return fontDefault
         Else
+            fontDefault.Dispose()
             Return fonts(i)
         End If
     End Function
@@ -175,8 +186,7 @@ Public Class AboutDialog
     End Sub
 
     ''' <summary>
-    ''' Opens the default mail handler. After the message the exception is rethrown, so it still
-    ''' propagates.
+    ''' Opens the default mail handler, or says that no email application can be found.
     ''' </summary>
     Private Sub llbSuport_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbSupport.LinkClicked
         Try
@@ -185,7 +195,6 @@ Public Class AboutDialog
             Process.Start(psi)
         Catch
             MessageBox.Show("An email application cannot be found.", Me.AssemblyTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Throw
         End Try
     End Sub
 
@@ -216,13 +225,14 @@ Public Class AboutDialog
         Dim versionNumber As String = "v" + major + "." + minor + "." + Environment.Version.Build.ToString
         Try
             If major.Trim() = "2" And minor.Trim() = "0" Then
-                Dim ndpKey As RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\NET Framework Setup\NDP\" + versionNumber)
-                Dim servicePackValue As String = ndpKey.GetValue("SP").ToString()
-                If servicePackValue <> "0" Then
-                    Return servicePackValue
-                Else
-                    Return String.Empty
-                End If
+                Using ndpKey As RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\NET Framework Setup\NDP\" + versionNumber)
+                    Dim servicePackValue As String = ndpKey.GetValue("SP").ToString()
+                    If servicePackValue <> "0" Then
+                        Return servicePackValue
+                    Else
+                        Return String.Empty
+                    End If
+                End Using
             Else
                 Return String.Empty
             End If
@@ -244,12 +254,16 @@ Public Class AboutDialog
 
             If strOSPlatform = "Win32" Then
                 regKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion", False)
-                UserCustomerOrganization = regKey.GetValue("RegisteredOrganization").ToString
+                Using regKey
+                    UserCustomerOrganization = regKey.GetValue("RegisteredOrganization").ToString
+                End Using
                 Return UserCustomerOrganization
 
             ElseIf strOSPlatform = "Win32NT" Then
                 regKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows NT\CurrentVersion", False)
-                UserCustomerOrganization = regKey.GetValue("RegisteredOrganization").ToString
+                Using regKey
+                    UserCustomerOrganization = regKey.GetValue("RegisteredOrganization").ToString
+                End Using
                 Return UserCustomerOrganization
 
             Else
@@ -273,12 +287,16 @@ Public Class AboutDialog
 
             If strOSPlatform = "Win32" Then
                 regKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion", False)
-                UserCustomerName = regKey.GetValue("RegisteredOwner").ToString
+                Using regKey
+                    UserCustomerName = regKey.GetValue("RegisteredOwner").ToString
+                End Using
                 Return UserCustomerName
 
             ElseIf strOSPlatform = "Win32NT" Then
                 regKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows NT\CurrentVersion", False)
-                UserCustomerName = regKey.GetValue("RegisteredOwner").ToString
+                Using regKey
+                    UserCustomerName = regKey.GetValue("RegisteredOwner").ToString
+                End Using
                 Return UserCustomerName
 
             Else
@@ -362,14 +380,15 @@ Public Class AboutDialog
     ''' 93,784,000 ms gives 1 day, 2 h, 3 min, 4 s and returns " 1:02:03:04".
     ''' </summary>
     Private Shared Function GetOSUptime() As String
-        Dim intDays, intHrs, intMins, intSecs, intTime As Integer
+        Dim intDays, intHrs, intMins, intSecs As Integer, intTime As Long
         Dim strDays, strHrs, strMins, strSecs As String
         strDays = "" : strHrs = "" : strMins = "" : strSecs = ""
 
         Try
             System.Windows.Forms.Application.DoEvents()
 
-            intTime = TickCount() 'Returns the number of milliseconds windows has been running for
+            ' Read unsigned, so that it stays positive after 24.9 days (up to 49.7).
+            intTime = TickCount() And &HFFFFFFFFL 'Returns the number of milliseconds windows has been running for
 
             Do
                 intDays = Int(intTime / 86400000)

@@ -48,7 +48,9 @@ Public Class BTDevDetails
         ' Models are matched on the first six characters of the ID. For example, "001A7DDA7113"
         ' becomes the pattern "001A7D%". An ID shorter than six characters is used whole.
         AdapterHUDA.SelectCommand.Parameters.AddWithValue("?", Mid(Deviced(0).Trim, 1, 6) & "%")
-        AdapterHUDA.Fill(DataSetHUDA, "HUDA")
+        SyncLock MainForm.locking
+            AdapterHUDA.Fill(DataSetHUDA, "HUDA")
+        End SyncLock
         ' Math.Max forces one pass when no rows match, so a "Device" item with the default
         ' thumbnail is still shown.
         For Ix As Integer = 0 To Math.Max(DataSetHUDA.Tables("HUDA").Rows.Count - 1, 0)
@@ -245,7 +247,10 @@ Public Class BTDevDetails
         ' OneFileName.
         Cmdinsert.CommandText = "DELETE FROM OneFileBeam  WHERE     (OneFileBeam.SentBlueID = ?)"
         Cmdinsert.Parameters.AddWithValue("?", Dev(0).Trim)
-        Cmdinsert.ExecuteNonQuery()
+        SyncLock MainForm.locking
+            Cmdinsert.ExecuteNonQuery()
+        End SyncLock
+        Cmdinsert.Dispose()
         ' if we should wait for the timeout to end before sending to other bat magic
         ' or if we should send it as soon as OK, Final received
         Dim Accepte As Boolean

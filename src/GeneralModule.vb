@@ -270,8 +270,9 @@ Public Module GeneralModule
                 regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(strKeyPath, True)
                 ' With True, a missing value raises an exception, so disabling twice reports an
                 ' error.
-                regKey.DeleteValue(My.Application.Info.Title, True)
-                regKey.Close()
+                Using regKey
+                    regKey.DeleteValue(My.Application.Info.Title, True)
+                End Using
             End If
 
 

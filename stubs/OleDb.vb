@@ -33,6 +33,7 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbCommand
+        Inherits ComponentModel.Component
 
         Public Connection As OleDbConnection
         Public CommandText As String

@@ -33,4 +33,23 @@ Public Class AboutDialogTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TheSupportLinkOnAMachineWithoutAMailClientSaysSoAndTheDialogStaysOpen()
+        OnOwnThread(
+            Sub()
+                Dim about = Forms.AboutDialog
+                about.Show()
+                ' With nothing on the PATH, no mail client can be found.
+                Dim path As String = Environment.GetEnvironmentVariable("PATH")
+                Environment.SetEnvironmentVariable("PATH", "")
+                Try
+                    WithDialog(Sub() Raise(about.llbSupport, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(about.llbSupport.Links(0))),
+                               Sub() Application.OpenForms.Cast(Of Form)().Single(Function(form) form.Modal).DialogResult = DialogResult.OK)
+                Finally
+                    Environment.SetEnvironmentVariable("PATH", path)
+                End Try
+                Assert.True(about.Visible)
+            End Sub)
+    End Sub
+
 End Class
