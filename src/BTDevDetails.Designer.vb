@@ -29,14 +29,14 @@ Partial Class BTDevDetails
         Me.Label7 = New System.Windows.Forms.Label
         Me.Label8 = New System.Windows.Forms.Label
         Me.Button2 = New System.Windows.Forms.Button
-        Me.Label5 = New System.Windows.Forms.Label
+        Me.lblUniqueID = New System.Windows.Forms.Label
         Me.Label6 = New System.Windows.Forms.Label
-        Me.Label3 = New System.Windows.Forms.Label
+        Me.lblStatus = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
-        Me.Label2 = New System.Windows.Forms.Label
+        Me.lblTries = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
-        Me.Button1 = New System.Windows.Forms.Button
-        Me.ListW = New System.Windows.Forms.ListView
+        Me.btnResend = New System.Windows.Forms.Button
+        Me.lvwModels = New System.Windows.Forms.ListView
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
         Me.btnOK = New System.Windows.Forms.Button
         Me.pnlHeader = New System.Windows.Forms.Panel
@@ -61,14 +61,14 @@ Partial Class BTDevDetails
         Me.pnlForm.Controls.Add(Me.Label7)
         Me.pnlForm.Controls.Add(Me.Label8)
         Me.pnlForm.Controls.Add(Me.Button2)
-        Me.pnlForm.Controls.Add(Me.Label5)
+        Me.pnlForm.Controls.Add(Me.lblUniqueID)
         Me.pnlForm.Controls.Add(Me.Label6)
-        Me.pnlForm.Controls.Add(Me.Label3)
+        Me.pnlForm.Controls.Add(Me.lblStatus)
         Me.pnlForm.Controls.Add(Me.Label4)
-        Me.pnlForm.Controls.Add(Me.Label2)
+        Me.pnlForm.Controls.Add(Me.lblTries)
         Me.pnlForm.Controls.Add(Me.Label1)
-        Me.pnlForm.Controls.Add(Me.Button1)
-        Me.pnlForm.Controls.Add(Me.ListW)
+        Me.pnlForm.Controls.Add(Me.btnResend)
+        Me.pnlForm.Controls.Add(Me.lvwModels)
         Me.pnlForm.Controls.Add(Me.TableLayoutPanel1)
         Me.pnlForm.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.pnlForm.Location = New System.Drawing.Point(3, 31)
@@ -150,13 +150,13 @@ Partial Class BTDevDetails
         Me.Button2.Text = "Add to ignorance list"
         Me.Button2.UseVisualStyleBackColor = False
         '
-        'Label5
+        'lblUniqueID
         '
-        Me.Label5.Location = New System.Drawing.Point(76, 260)
-        Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(99, 15)
-        Me.Label5.TabIndex = 10
-        Me.Label5.Text = "2"
+        Me.lblUniqueID.Location = New System.Drawing.Point(76, 260)
+        Me.lblUniqueID.Name = "lblUniqueID"
+        Me.lblUniqueID.Size = New System.Drawing.Size(99, 15)
+        Me.lblUniqueID.TabIndex = 10
+        Me.lblUniqueID.Text = "2"
         '
         'Label6
         '
@@ -167,13 +167,13 @@ Partial Class BTDevDetails
         Me.Label6.TabIndex = 9
         Me.Label6.Text = "Unique ID:"
         '
-        'Label3
+        'lblStatus
         '
-        Me.Label3.Location = New System.Drawing.Point(286, 286)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(99, 15)
-        Me.Label3.TabIndex = 8
-        Me.Label3.Text = "2"
+        Me.lblStatus.Location = New System.Drawing.Point(286, 286)
+        Me.lblStatus.Name = "lblStatus"
+        Me.lblStatus.Size = New System.Drawing.Size(99, 15)
+        Me.lblStatus.TabIndex = 8
+        Me.lblStatus.Text = "2"
         '
         'Label4
         '
@@ -184,13 +184,13 @@ Partial Class BTDevDetails
         Me.Label4.TabIndex = 7
         Me.Label4.Text = "Status:"
         '
-        'Label2
+        'lblTries
         '
-        Me.Label2.Location = New System.Drawing.Point(287, 260)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(99, 15)
-        Me.Label2.TabIndex = 6
-        Me.Label2.Text = "2"
+        Me.lblTries.Location = New System.Drawing.Point(287, 260)
+        Me.lblTries.Name = "lblTries"
+        Me.lblTries.Size = New System.Drawing.Size(99, 15)
+        Me.lblTries.TabIndex = 6
+        Me.lblTries.Text = "2"
         '
         'Label1
         '
@@ -201,29 +201,29 @@ Partial Class BTDevDetails
         Me.Label1.TabIndex = 5
         Me.Label1.Text = "Tries:"
         '
-        'Button1
+        'btnResend
         '
-        Me.Button1.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.Button1.BackColor = System.Drawing.SystemColors.ButtonFace
-        Me.Button1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.Button1.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.Button1.FlatAppearance.BorderColor = System.Drawing.Color.Black
-        Me.Button1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Button1.Location = New System.Drawing.Point(162, 368)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(222, 27)
-        Me.Button1.TabIndex = 4
-        Me.Button1.Text = "Resend"
-        Me.Button1.UseVisualStyleBackColor = False
+        Me.btnResend.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.btnResend.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.btnResend.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnResend.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnResend.FlatAppearance.BorderColor = System.Drawing.Color.Black
+        Me.btnResend.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnResend.Location = New System.Drawing.Point(162, 368)
+        Me.btnResend.Name = "btnResend"
+        Me.btnResend.Size = New System.Drawing.Size(222, 27)
+        Me.btnResend.TabIndex = 4
+        Me.btnResend.Text = "Resend"
+        Me.btnResend.UseVisualStyleBackColor = False
         '
-        'ListW
+        'lvwModels
         '
-        Me.ListW.LargeImageList = Me.ImageList1
-        Me.ListW.Location = New System.Drawing.Point(5, 29)
-        Me.ListW.Name = "ListW"
-        Me.ListW.Size = New System.Drawing.Size(384, 216)
-        Me.ListW.TabIndex = 3
-        Me.ListW.UseCompatibleStateImageBehavior = False
+        Me.lvwModels.LargeImageList = Me.ImageList1
+        Me.lvwModels.Location = New System.Drawing.Point(5, 29)
+        Me.lvwModels.Name = "lvwModels"
+        Me.lvwModels.Size = New System.Drawing.Size(384, 216)
+        Me.lvwModels.TabIndex = 3
+        Me.lvwModels.UseCompatibleStateImageBehavior = False
         '
         'TableLayoutPanel1
         '
@@ -335,14 +335,14 @@ Partial Class BTDevDetails
     Friend WithEvents picClose As System.Windows.Forms.PictureBox
     Friend WithEvents lblForm As System.Windows.Forms.Label
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents ListW As System.Windows.Forms.ListView
+    Friend WithEvents lvwModels As System.Windows.Forms.ListView
     Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btnResend As System.Windows.Forms.Button
+    Friend WithEvents lblTries As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblUniqueID As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label

@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Public Class BTDevDetails
 
-    Private Sub DownloadPlugInDialog_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub BTDevDetails_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the dialog with OK, the same as the Close button. KeyPreview lets the form
         ' see the key before the focused control does.
         If e.KeyCode = Keys.Escape Then
@@ -31,12 +31,12 @@ Public Class BTDevDetails
 
 
     Private Sub BTDevDetails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Deviced() As String
+        Dim DeviceFields() As String
         ' DeviceString holds fields joined by "-!@#$%^&-". Field 0 is the device ID and field 2 is
         ' its device type.
-        Deviced = Split(MainForm.DeviceString, "-!@#$%^&-")
+        DeviceFields = Split(MainForm.DeviceString, "-!@#$%^&-")
 
-        ListW.Items.Clear()
+        lvwModels.Items.Clear()
 
         btnOK.Enabled = True
 
@@ -47,7 +47,7 @@ Public Class BTDevDetails
                 "FROM         DevicesImage  WHERE     (DeviceID LIKE ?)", MainForm.Conn)
         ' Models are matched on the first six characters of the ID. For example, "001A7DDA7113"
         ' becomes the pattern "001A7D%". An ID shorter than six characters is used whole.
-        AdapterHUDA.SelectCommand.Parameters.AddWithValue("?", Mid(Deviced(0).Trim, 1, 6) & "%")
+        AdapterHUDA.SelectCommand.Parameters.AddWithValue("?", Mid(DeviceFields(0).Trim, 1, 6) & "%")
         SyncLock MainForm.locking
             AdapterHUDA.Fill(DataSetHUDA, "HUDA")
         End SyncLock
@@ -55,48 +55,48 @@ Public Class BTDevDetails
         ' thumbnail is still shown.
         For Ix As Integer = 0 To Math.Max(DataSetHUDA.Tables("HUDA").Rows.Count - 1, 0)
             If DataSetHUDA.Tables("HUDA").Rows.Count = 0 Then
-                Dim LIink As String
-                LIink = IO.Path.Combine(Application.StartupPath, "img", "thumbnail.bmp")
+                Dim ImagePath As String
+                ImagePath = IO.Path.Combine(Application.StartupPath, "img", "thumbnail.bmp")
                 ' Load has no Try block, so a missing or unreadable image file throws out of Load.
-                Dim bmp As New Bitmap(LIink)
+                Dim bmp As New Bitmap(ImagePath)
                 ImageList1.Images.Add(bmp)
-                ' The item takes the index of the image just added, which keeps ListW items and
+                ' The item takes the index of the image just added, which keeps lvwModels items and
                 ' ImageList1 in step.
-                ListW.Items.Add("Device", ImageList1.Images.Count - 1)
-                ListW.Items(ListW.Items.Count - 1).Tag = LIink
+                lvwModels.Items.Add("Device", ImageList1.Images.Count - 1)
+                lvwModels.Items(lvwModels.Items.Count - 1).Tag = ImagePath
             Else
-                Dim LIink As String
-                LIink = IO.Path.Combine(Application.StartupPath, "img", DataSetHUDA.Tables("HUDA").Rows(Ix).Item("PicPath"))
-                Dim bmp As New Bitmap(LIink)
+                Dim ImagePath As String
+                ImagePath = IO.Path.Combine(Application.StartupPath, "img", DataSetHUDA.Tables("HUDA").Rows(Ix).Item("PicPath"))
+                Dim bmp As New Bitmap(ImagePath)
                 ImageList1.Images.Add(bmp)
-                ListW.Items.Add(DataSetHUDA.Tables("HUDA").Rows(Ix).Item("DeviceName"), ImageList1.Images.Count - 1)
-                ListW.Items(ListW.Items.Count - 1).Tag = LIink
+                lvwModels.Items.Add(DataSetHUDA.Tables("HUDA").Rows(Ix).Item("DeviceName"), ImageList1.Images.Count - 1)
+                lvwModels.Items(lvwModels.Items.Count - 1).Tag = ImagePath
             End If
         Next
 
-        Dim Accepte As Boolean
-        Accepte = False
-        ' Accepte stays False if OneFileSentForCondition fails, because Acceptance is only written
+        Dim Accepted As Boolean
+        Accepted = False
+        ' Accepted stays False if OneFileSentForCondition fails, because Acceptance is only written
         ' on success.
-        OneFileSentForCondition(Deviced(0).Trim, Accepte)
-        If Accepte = True Then
-            Label3.Text = "add text"
+        OneFileSentForCondition(DeviceFields(0).Trim, Accepted)
+        If Accepted = True Then
+            lblStatus.Text = "add text"
         Else
-            Label3.Text = "change text"
+            lblStatus.Text = "change text"
         End If
     End Sub
 
     ''' <summary>
     ''' Sets Acceptance to True when this device already has an 'OK, Final' row for the current
     ''' file, or when the attempt count and device type rules allow it. The queries match on
-    ''' Deviced(0) as split, while BATID is only shown in Label5.
+    ''' DeviceFields(0) as split, while BATID is only shown in lblUniqueID.
     ''' </summary>
     Public Sub OneFileSentForCondition(ByVal BATID As String, ByRef Acceptance As Boolean)
-        Dim Accepte As Boolean
-        Accepte = False
+        Dim Accepted As Boolean
+        Accepted = False
 
-        Dim Deviced() As String
-        Deviced = Split(MainForm.DeviceString, "-!@#$%^&-")
+        Dim DeviceFields() As String
+        DeviceFields = Split(MainForm.DeviceString, "-!@#$%^&-")
 
         Try
 
@@ -107,7 +107,7 @@ Public Class BTDevDetails
             Adapter = New OleDb.OleDbDataAdapter("SELECT     SentBlueID, StatusCode   FROM  OneFileBeam " & _
           " WHERE     (SentBlueID = ?) AND (FileName = ?) AND " & _
           " (StatusCode = 'OK, Final')", MainForm.Conn)
-            Adapter.SelectCommand.Parameters.AddWithValue("?", Deviced(0))
+            Adapter.SelectCommand.Parameters.AddWithValue("?", DeviceFields(0))
             Adapter.SelectCommand.Parameters.AddWithValue("?", MainForm.OneFileName.Trim)
 
             ' Every Fill on MainForm.Conn runs under MainForm.locking.
@@ -118,10 +118,10 @@ Public Class BTDevDetails
 
             If DataSet.Tables("HUDA").Rows.Count = 0 Then
             Else
-                ' This exit happens before Label2 and Label5 are set, so a delivered device keeps
+                ' This exit happens before lblTries and lblUniqueID are set, so a delivered device keeps
                 ' the designer text "2" in both labels.
-                Accepte = True
-                Acceptance = Accepte
+                Accepted = True
+                Acceptance = Accepted
                 Exit Sub
             End If
             ' Has file been sent
@@ -135,7 +135,7 @@ Public Class BTDevDetails
             AdapterSent = New OleDb.OleDbDataAdapter("SELECT     SentBlueID, StatusCode   FROM  OneFileBeam " & _
           " WHERE     (SentBlueID = ?) AND (FileName = ?)", _
           MainForm.Conn)
-            AdapterSent.SelectCommand.Parameters.AddWithValue("?", Deviced(0))
+            AdapterSent.SelectCommand.Parameters.AddWithValue("?", DeviceFields(0))
             AdapterSent.SelectCommand.Parameters.AddWithValue("?", MainForm.OneFileName.Trim)
 
             SyncLock MainForm.locking
@@ -143,39 +143,39 @@ Public Class BTDevDetails
             End SyncLock
 
             ' This counts every attempt for this device and file, whatever its status.
-            Label2.Text = DataSetSent.Tables("HUDA").Rows.Count & " devices"
-            Label5.Text = BATID
+            lblTries.Text = DataSetSent.Tables("HUDA").Rows.Count & " devices"
+            lblUniqueID.Text = BATID
             If MainForm.ContToSuccess = "Yes" Then
                 If DataSet.Tables("HUDA").Rows.Count = 0 Then
 
 
-                    ' Accepte becomes False when the device type falls in the selected group.
+                    ' Accepted becomes False when the device type falls in the selected group.
                     ' "All" gives False for any type. An unrecognised DevicesType leaves the value
                     ' False.
                     If MainForm.DevicesType.Trim = "NormalAndSmart" Then
-                        If Deviced(2).Trim = "CellPhone" Or Deviced(2).Trim = "SmartPhone" Then
-                            Accepte = False
+                        If DeviceFields(2).Trim = "CellPhone" Or DeviceFields(2).Trim = "SmartPhone" Then
+                            Accepted = False
                         Else
-                            Accepte = True
+                            Accepted = True
                         End If
                     ElseIf MainForm.DevicesType.Trim = "PDA" Then
-                        If Deviced(2).Trim = "PdaComputer" Then
-                            Accepte = False
+                        If DeviceFields(2).Trim = "PdaComputer" Then
+                            Accepted = False
                         Else
-                            Accepte = True
+                            Accepted = True
                         End If
                     ElseIf MainForm.DevicesType.Trim = "NormalAndSmartAndPDA" Then
-                        If Deviced(2).Trim = "CellPhone" Or Deviced(2).Trim = "SmartPhone" Or Deviced(2).Trim = "PdaComputer" Then
-                            Accepte = False
+                        If DeviceFields(2).Trim = "CellPhone" Or DeviceFields(2).Trim = "SmartPhone" Or DeviceFields(2).Trim = "PdaComputer" Then
+                            Accepted = False
                         Else
-                            Accepte = True
+                            Accepted = True
                         End If
                     ElseIf MainForm.DevicesType.Trim = "All" Then
-                        Accepte = False
+                        Accepted = False
                     End If
 
                 Else
-                    Accepte = True
+                    Accepted = True
                 End If
             ElseIf MainForm.ContToSuccess = "No" Then
 
@@ -186,7 +186,7 @@ Public Class BTDevDetails
                 AdapterSentAllUp = New OleDb.OleDbDataAdapter("SELECT     SentBlueID, StatusCode   FROM  OneFileBeam " & _
               " WHERE     (SentBlueID = ?) AND (FileName = ?)", _
               MainForm.Conn)
-                AdapterSentAllUp.SelectCommand.Parameters.AddWithValue("?", Deviced(0))
+                AdapterSentAllUp.SelectCommand.Parameters.AddWithValue("?", DeviceFields(0))
                 AdapterSentAllUp.SelectCommand.Parameters.AddWithValue("?", MainForm.OneFileName.Trim)
 
                 SyncLock MainForm.locking
@@ -198,28 +198,28 @@ Public Class BTDevDetails
                 ' by type and four give True.
                 If DataSetSentAllUp.Tables("HUDA").Rows.Count <= MainForm.LimitTryCount Then
                     If MainForm.DevicesType.Trim = "NormalAndSmart" Then
-                        If Deviced(2).Trim = "CellPhone" Or Deviced(2).Trim = "SmartPhone" Then
-                            Accepte = False
+                        If DeviceFields(2).Trim = "CellPhone" Or DeviceFields(2).Trim = "SmartPhone" Then
+                            Accepted = False
                         Else
-                            Accepte = True
+                            Accepted = True
                         End If
                     ElseIf MainForm.DevicesType.Trim = "PDA" Then
-                        If Deviced(2).Trim = "PdaComputer" Then
-                            Accepte = False
+                        If DeviceFields(2).Trim = "PdaComputer" Then
+                            Accepted = False
                         Else
-                            Accepte = True
+                            Accepted = True
                         End If
                     ElseIf MainForm.DevicesType.Trim = "NormalAndSmartAndPDA" Then
-                        If Deviced(2).Trim = "CellPhone" Or Deviced(2).Trim = "SmartPhone" Or Deviced(2).Trim = "PdaComputer" Then
-                            Accepte = False
+                        If DeviceFields(2).Trim = "CellPhone" Or DeviceFields(2).Trim = "SmartPhone" Or DeviceFields(2).Trim = "PdaComputer" Then
+                            Accepted = False
                         Else
-                            Accepte = True
+                            Accepted = True
                         End If
                     ElseIf MainForm.DevicesType.Trim = "All" Then
-                        Accepte = False
+                        Accepted = False
                     End If
                 Else
-                    Accepte = True
+                    Accepted = True
                 End If
             End If
 
@@ -227,7 +227,7 @@ Public Class BTDevDetails
             ' if we should wait for the timeout to end before sending to other bat magic
             ' or if we should send it as soon as OK, Final received
 
-            Acceptance = Accepte
+            Acceptance = Accepted
         Catch ex As Exception
             ' On any error the caller's Acceptance is left as it was passed in.
             MsgBox("OneFileSentForCondition:" & ex.Message)
@@ -236,49 +236,49 @@ Public Class BTDevDetails
 
 
     'delete
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResend.Click
 
-        Dim Dev() As String
-        Dev = Split(MainForm.DeviceString, "-!@#$%^&-")
+        Dim DeviceFields() As String
+        DeviceFields = Split(MainForm.DeviceString, "-!@#$%^&-")
 
-        Dim Cmdinsert As New OleDb.OleDbCommand
-        Cmdinsert.Connection = MainForm.Conn
+        Dim CmdDelete As New OleDb.OleDbCommand
+        CmdDelete.Connection = MainForm.Conn
         ' This removes every OneFileBeam row for the device across all file names, not only
         ' OneFileName.
-        Cmdinsert.CommandText = "DELETE FROM OneFileBeam  WHERE     (OneFileBeam.SentBlueID = ?)"
-        Cmdinsert.Parameters.AddWithValue("?", Dev(0).Trim)
+        CmdDelete.CommandText = "DELETE FROM OneFileBeam  WHERE     (OneFileBeam.SentBlueID = ?)"
+        CmdDelete.Parameters.AddWithValue("?", DeviceFields(0).Trim)
         SyncLock MainForm.locking
-            Cmdinsert.ExecuteNonQuery()
+            CmdDelete.ExecuteNonQuery()
         End SyncLock
-        Cmdinsert.Dispose()
+        CmdDelete.Dispose()
         ' if we should wait for the timeout to end before sending to other bat magic
         ' or if we should send it as soon as OK, Final received
-        Dim Accepte As Boolean
-        Accepte = False
+        Dim Accepted As Boolean
+        Accepted = False
         ' After the delete, the 'OK, Final' lookup finds no rows, so the result depends only on
         ' the type and try-count rules.
-        OneFileSentForCondition(Dev(0).Trim, Accepte)
-        If Accepte = True Then
-            Label3.Text = "Deleting"
+        OneFileSentForCondition(DeviceFields(0).Trim, Accepted)
+        If Accepted = True Then
+            lblStatus.Text = "Deleting"
         Else
-            Label3.Text = "Deleted"
+            lblStatus.Text = "Deleted"
         End If
     End Sub
 
-    Private Sub Button1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button1.MouseDown
-        Button1.FlatAppearance.BorderColor = System.Drawing.Color.DodgerBlue
+    Private Sub Button1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResend.MouseDown
+        btnResend.FlatAppearance.BorderColor = System.Drawing.Color.DodgerBlue
     End Sub
 
-    Private Sub Button1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.MouseEnter
-        Button1.FlatAppearance.BorderColor = System.Drawing.Color.DarkOrange
+    Private Sub Button1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResend.MouseEnter
+        btnResend.FlatAppearance.BorderColor = System.Drawing.Color.DarkOrange
     End Sub
 
-    Private Sub Button1_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.MouseLeave
-        Button1.FlatAppearance.BorderColor = System.Drawing.Color.Black
+    Private Sub Button1_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResend.MouseLeave
+        btnResend.FlatAppearance.BorderColor = System.Drawing.Color.Black
     End Sub
 
-    Private Sub Button1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button1.MouseUp
-        Button1.FlatAppearance.BorderColor = System.Drawing.Color.Black
+    Private Sub Button1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResend.MouseUp
+        btnResend.FlatAppearance.BorderColor = System.Drawing.Color.Black
     End Sub
 
 

@@ -33,8 +33,8 @@ Public Class DetailsRulesTests
             Sub()
                 Dim dialog As Global.QuasaZo.BTDevDetails = Nothing
                 Assert.True(Accepted({Device & "|Welcome.jpg|OK, Final"}, "CellPhone", "Yes", "NormalAndSmart", dialog))
-                Assert.Equal("2", dialog.Label2.Text)
-                Assert.Equal("2", dialog.Label5.Text)
+                Assert.Equal("2", dialog.lblTries.Text)
+                Assert.Equal("2", dialog.lblUniqueID.Text)
             End Sub)
     End Sub
 
@@ -46,8 +46,8 @@ Public Class DetailsRulesTests
                 Dim beams = {Device & "|Welcome.jpg|Refused", Device & "|Welcome.jpg|Timeout", Device & "|Welcome.jpg|Failed",
                              Device & "|Other.jpg|OK, Final", "0017E5A1B2C3|Welcome.jpg|Refused"}
                 Assert.False(Accepted(beams, "CellPhone", "Yes", "NormalAndSmart", dialog))
-                Assert.Equal("3 devices", dialog.Label2.Text)
-                Assert.Equal(Device, dialog.Label5.Text)
+                Assert.Equal("3 devices", dialog.lblTries.Text)
+                Assert.Equal(Device, dialog.lblUniqueID.Text)
             End Sub)
     End Sub
 

@@ -20,9 +20,9 @@ Public Class MainFormTests
                    Sub()
                        Dim dialog = Forms.BTDevDetails
                        If whileOpen IsNot Nothing Then whileOpen(dialog)
-                       Assert.Equal(dialog.ListW.Items.Count, dialog.ListW.LargeImageList.Images.Count)
-                       shown.AddRange(dialog.ListW.Items.Cast(Of ListViewItem)().Select(Function(item) item.Text).OrderBy(Function(text) text))
-                       shown.AddRange({dialog.Label2.Text, dialog.Label5.Text, dialog.Label3.Text})
+                       Assert.Equal(dialog.lvwModels.Items.Count, dialog.lvwModels.LargeImageList.Images.Count)
+                       shown.AddRange(dialog.lvwModels.Items.Cast(Of ListViewItem)().Select(Function(item) item.Text).OrderBy(Function(text) text))
+                       shown.AddRange({dialog.lblTries.Text, dialog.lblUniqueID.Text, dialog.lblStatus.Text})
                        dialog.btnOK.PerformClick()
                    End Sub)
         Return shown
@@ -69,7 +69,7 @@ Public Class MainFormTests
                 Forms.MainForm.Show()
                 Database({}, {"001A7DDA7113|Welcome.jpg|Refused", "001A7DDA7113|Other.jpg|OK, Final", "0017E5A1B2C3|Welcome.jpg|Timeout"})
 
-                Assert.Equal({"Device", "0 devices", "001A7DDA7113", "Deleted"}, Details(0, Sub(dialog) dialog.Button1.PerformClick()))
+                Assert.Equal({"Device", "0 devices", "001A7DDA7113", "Deleted"}, Details(0, Sub(dialog) dialog.btnResend.PerformClick()))
                 Assert.Equal({"0017E5A1B2C3|Welcome.jpg"}, Beams())
             End Sub)
     End Sub
