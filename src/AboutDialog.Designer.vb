@@ -14,7 +14,7 @@ Partial Class AboutDialog
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents lblSepartorTop As System.Windows.Forms.Label
+    Friend WithEvents lblSeparatorTop As System.Windows.Forms.Label
     Friend WithEvents pnlHeader As System.Windows.Forms.Panel
     Friend WithEvents picClose As System.Windows.Forms.PictureBox
     Friend WithEvents lblAbout As System.Windows.Forms.Label
@@ -49,7 +49,7 @@ Partial Class AboutDialog
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AboutDialog))
         Me.tmrTickCount = New System.Windows.Forms.Timer(Me.components)
-        Me.lblSepartorTop = New System.Windows.Forms.Label
+        Me.lblSeparatorTop = New System.Windows.Forms.Label
         Me.pnlHeader = New System.Windows.Forms.Panel
         Me.lblAbout = New System.Windows.Forms.Label
         Me.picClose = New System.Windows.Forms.PictureBox
@@ -87,15 +87,15 @@ Partial Class AboutDialog
         '
         Me.tmrTickCount.Interval = 1000
         '
-        'lblSepartorTop
+        'lblSeparatorTop
         '
-        Me.lblSepartorTop.BackColor = System.Drawing.SystemColors.Control
-        Me.lblSepartorTop.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblSepartorTop.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.lblSepartorTop.Location = New System.Drawing.Point(2, 94)
-        Me.lblSepartorTop.Name = "lblSepartorTop"
-        Me.lblSepartorTop.Size = New System.Drawing.Size(386, 3)
-        Me.lblSepartorTop.TabIndex = 5
+        Me.lblSeparatorTop.BackColor = System.Drawing.SystemColors.Control
+        Me.lblSeparatorTop.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblSeparatorTop.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.lblSeparatorTop.Location = New System.Drawing.Point(2, 94)
+        Me.lblSeparatorTop.Name = "lblSeparatorTop"
+        Me.lblSeparatorTop.Size = New System.Drawing.Size(386, 3)
+        Me.lblSeparatorTop.TabIndex = 5
         '
         'pnlHeader
         '
@@ -401,7 +401,7 @@ Partial Class AboutDialog
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.ClientSize = New System.Drawing.Size(391, 411)
         Me.Controls.Add(Me.pnlHeader)
-        Me.Controls.Add(Me.lblSepartorTop)
+        Me.Controls.Add(Me.lblSeparatorTop)
         Me.Controls.Add(Me.pnlForm)
         Me.DoubleBuffered = True
         Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

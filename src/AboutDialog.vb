@@ -55,7 +55,7 @@ Public Class AboutDialog
             Me.lblOSDescription.Text = My.Computer.Info.OSFullName
             Me.lblProductVersion.Text = "Version " & My.Computer.Info.OSVersion & " Build " & System.Environment.OSVersion.Version.Build.ToString
             ' The service pack is appended only when the OS reports a non-empty one.
-            If Not System.Environment.OSVersion.ServicePack.ToString = "" Then Me.lblProductVersion.Text = Me.lblProductVersion.Text & " " & System.Environment.OSVersion.ServicePack.ToString
+            If Not System.Environment.OSVersion.ServicePack = "" Then Me.lblProductVersion.Text = Me.lblProductVersion.Text & " " & System.Environment.OSVersion.ServicePack
 
             Me.lblFramework.Text = "NET Framework Version " & GetFrameworkShortVersion()
 
@@ -65,7 +65,7 @@ Public Class AboutDialog
         Catch ex As Exception
             ' The error is shown to the user and then rethrown, so a failed load still reaches the
             ' caller.
-            MessageBox.Show(ex.Message.ToString, Me.AssemblyTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, Me.AssemblyTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Throw
         End Try
 
@@ -107,8 +107,6 @@ Public Class AboutDialog
     ''' less. If nothing fits, bold Verdana 9 is returned.
     ''' </summary>
     Private Function SelectFont(ByVal e As System.Windows.Forms.PaintEventArgs, ByVal Text As String) As Font
-        Dim strTitle As String = Text
-
         ' Specify the normal font for if the loop fails
         Dim fontDefault As New Font("Verdana", 9.0!, FontStyle.Bold)
         Dim flFontFound As Boolean = False
@@ -137,7 +135,7 @@ Public Class AboutDialog
         ' Step through the different fonts in the list
         For i = 0 To UBound(fonts, 1)
             ' Measure the text with each of the fonts
-            proposedSize = TextRenderer.MeasureText(e.Graphics, strTitle, fonts(i), sizeMax, flags)
+            proposedSize = TextRenderer.MeasureText(e.Graphics, Text, fonts(i), sizeMax, flags)
 
             ' Put in a 10 pixel buffer
             If proposedSize.Width <= (Me.lblTitle.Width - 10) Then
@@ -188,7 +186,7 @@ Public Class AboutDialog
     ''' <summary>
     ''' Opens the default mail handler, or says that no email application can be found.
     ''' </summary>
-    Private Sub llbSuport_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbSupport.LinkClicked
+    Private Sub llbSupport_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbSupport.LinkClicked
         Try
             Dim psi As ProcessStartInfo = New ProcessStartInfo("mailto:support@helpdesk.example")
             psi.WindowStyle = ProcessWindowStyle.Normal
