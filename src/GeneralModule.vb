@@ -83,9 +83,9 @@ Public Module GeneralModule
             Case "Button"
                 For Each childctl As Control In Container.Controls
                     If TypeOf childctl Is System.Windows.Forms.Button Then
-                        Dim parent As System.Windows.Forms.Button = CType(childctl, Button)
-                        parent.BackgroundImage = My.Resources.ResourceManager.GetObject(BackgroundImage)
-                        parent.BackgroundImageLayout = ImageLayout.Stretch
+                        Dim childButton As System.Windows.Forms.Button = CType(childctl, Button)
+                        childButton.BackgroundImage = My.Resources.ResourceManager.GetObject(BackgroundImage)
+                        childButton.BackgroundImageLayout = ImageLayout.Stretch
                     End If
                     ' The recursion runs for every control that has children, so buttons nested in
                     ' panels or group boxes are reached too.
@@ -95,9 +95,9 @@ Public Module GeneralModule
             Case "Panel"
                 For Each childctl As Control In Container.Controls
                     If TypeOf childctl Is System.Windows.Forms.Panel Then
-                        Dim parent As System.Windows.Forms.Panel = CType(childctl, Panel)
-                        parent.BackgroundImage = My.Resources.ResourceManager.GetObject(BackgroundImage)
-                        parent.BackgroundImageLayout = ImageLayout.Stretch
+                        Dim childPanel As System.Windows.Forms.Panel = CType(childctl, Panel)
+                        childPanel.BackgroundImage = My.Resources.ResourceManager.GetObject(BackgroundImage)
+                        childPanel.BackgroundImageLayout = ImageLayout.Stretch
                     End If
                     If childctl.HasChildren Then SetBackgroundImage(childctl, ControlType, BackgroundImage)
 
@@ -105,9 +105,9 @@ Public Module GeneralModule
             Case "RadioButton"
                 For Each childctl As Control In Container.Controls
                     If TypeOf childctl Is System.Windows.Forms.RadioButton Then
-                        Dim parent As System.Windows.Forms.RadioButton = CType(childctl, RadioButton)
-                        parent.BackgroundImage = My.Resources.ResourceManager.GetObject(BackgroundImage)
-                        parent.BackgroundImageLayout = ImageLayout.Stretch
+                        Dim childRadioButton As System.Windows.Forms.RadioButton = CType(childctl, RadioButton)
+                        childRadioButton.BackgroundImage = My.Resources.ResourceManager.GetObject(BackgroundImage)
+                        childRadioButton.BackgroundImageLayout = ImageLayout.Stretch
                     End If
                     If childctl.HasChildren Then SetBackgroundImage(childctl, ControlType, BackgroundImage)
 
@@ -124,8 +124,8 @@ Public Module GeneralModule
     Friend Function GetCenterBounds(ByVal form As Form) As Point
 
         'uses Screen object to determine center of screen as a System.Drawing.Point
-        Dim width As Integer
-        Dim height As Integer
+        Dim left As Integer
+        Dim top As Integer
 
         Try
 
@@ -133,18 +133,18 @@ Public Module GeneralModule
             ' half-sizes instead.
             If form.WindowState = FormWindowState.Normal Then
 
-                width = Math.Round((My.Computer.Screen.Bounds.Width / 2) - (form.Width / 2))
-                height = Math.Round((My.Computer.Screen.Bounds.Height / 2) - (form.Height / 2))
+                left = Math.Round((My.Computer.Screen.Bounds.Width / 2) - (form.Width / 2))
+                top = Math.Round((My.Computer.Screen.Bounds.Height / 2) - (form.Height / 2))
 
                 ' If either coordinate would be negative, both fall back to the origin, keeping
                 ' the form's top-left corner on screen.
-                If width < 0 Or height < 0 Then
+                If left < 0 Or top < 0 Then
 
                     Return New Point(0, 0)
 
                 Else
 
-                    Return New Point(width, height)
+                    Return New Point(left, top)
 
                 End If
 
@@ -152,16 +152,16 @@ Public Module GeneralModule
 
                 ' Treats the window as 585 by 465. On a 1920x1080 screen, 667.5 and 307.5 round to
                 ' even, giving (668, 308).
-                width = Math.Round((My.Computer.Screen.Bounds.Width / 2) - (292.5))
-                height = Math.Round((My.Computer.Screen.Bounds.Height / 2) - (232.5))
+                left = Math.Round((My.Computer.Screen.Bounds.Width / 2) - (292.5))
+                top = Math.Round((My.Computer.Screen.Bounds.Height / 2) - (232.5))
 
-                If width < 0 Or height < 0 Then
+                If left < 0 Or top < 0 Then
 
                     Return New Point(0, 0)
 
                 Else
 
-                    Return New Point(width, height)
+                    Return New Point(left, top)
 
                 End If
 
@@ -197,7 +197,7 @@ Public Module GeneralModule
         End Select
 
         ' Only these four forms are themed. Any other form name leaves everything unchanged.
-        Select Case form.Name.ToString
+        Select Case form.Name
             Case MainForm.Name
                 MainForm.BackgroundImage = My.Resources.ResourceManager.GetObject(FileName)
                 MainForm.BackgroundImageLayout = ImageLayout.Stretch
