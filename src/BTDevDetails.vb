@@ -236,7 +236,7 @@ Public Class BTDevDetails
 
 
     'delete
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResend.Click
+    Private Sub btnResend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResend.Click
 
         Dim DeviceFields() As String
         DeviceFields = Split(MainForm.DeviceString, "-!@#$%^&-")
@@ -265,19 +265,19 @@ Public Class BTDevDetails
         End If
     End Sub
 
-    Private Sub Button1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResend.MouseDown
+    Private Sub btnResend_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResend.MouseDown
         btnResend.FlatAppearance.BorderColor = System.Drawing.Color.DodgerBlue
     End Sub
 
-    Private Sub Button1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResend.MouseEnter
+    Private Sub btnResend_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResend.MouseEnter
         btnResend.FlatAppearance.BorderColor = System.Drawing.Color.DarkOrange
     End Sub
 
-    Private Sub Button1_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResend.MouseLeave
+    Private Sub btnResend_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResend.MouseLeave
         btnResend.FlatAppearance.BorderColor = System.Drawing.Color.Black
     End Sub
 
-    Private Sub Button1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResend.MouseUp
+    Private Sub btnResend_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResend.MouseUp
         btnResend.FlatAppearance.BorderColor = System.Drawing.Color.Black
     End Sub
 
